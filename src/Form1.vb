@@ -133,7 +133,7 @@ Public Class Form1
             path = appRegistry.GetValue("") 'regresa el path
 
             If path <> "" Then
-                path = path.Replace("%SYSTEMROOT%", IO.DriveInfo.GetDrives()(0).RootDirectory.ToString) 'C:\                
+                path = path.Replace("%SYSTEMROOT%", Environment.GetEnvironmentVariable("SystemRoot")) 'C:\WINDOWS                
                 ' Undoes the doubling done when writing, in case the stored value kept it.
                 path = path.Replace("\\", "\") 'revierte los \
 

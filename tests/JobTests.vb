@@ -56,11 +56,12 @@ Public Class JobTests
     <Fact>
     Public Sub CheckShowsTheIconThatTheRegistryNames()
         Dim icon As String = NewIcon()
-        Dim values As New Dictionary(Of String, String) From {{"cib", ""}, {"cic", "C:\\iconos\\cic.ico"}, {"cid", icon}}
+        Dim values As New Dictionary(Of String, String) From {{"cib", ""}, {"cic", "C:\\iconos\\cic.ico"}, {"cid", icon}, {"cie", "%SYSTEMROOT%\\iconos\\cie.ico"}}
         For Each ext In values.Keys
             Registry.ClassesRoot.CreateSubKey("." & ext).SetValue("", ext & ".Icon")
             Registry.ClassesRoot.CreateSubKey(ext & ".Icon\DefaultIcon").SetValue("", values(ext))
         Next
+        Environment.SetEnvironmentVariable("SystemRoot", "C:\WINDOWS")
         Try
             Run(Sub(main)
                     main.txtArch.Text = "cid"
@@ -72,7 +73,7 @@ Public Class JobTests
                     Assert.Equal({"Archivo nulo"}, Click(main.btnCheck))
                     Assert.Same(main.PictureBox1.InitialImage, main.PictureBox1.Image)
 
-                    For Each expected In {({"cia", "Establecer un icono nuevo..."}), ({"cib", "Haga Click en Examinar (...)"}), ({"cic", "C:\iconos\cic.ico"})}
+                    For Each expected In {({"cia", "Establecer un icono nuevo..."}), ({"cib", "Haga Click en Examinar (...)"}), ({"cic", "C:\iconos\cic.ico"}), ({"cie", "C:\WINDOWS\iconos\cie.ico"})}
                         main.txtArch.Text = expected(0)
                         main.btnCheck.PerformClick()
                         Assert.Equal(expected(1), main.txtIco.Text)
@@ -80,6 +81,7 @@ Public Class JobTests
                     Assert.Same(main.PictureBox1.InitialImage, main.PictureBox1.Image)
                 End Sub)
         Finally
+            Environment.SetEnvironmentVariable("SystemRoot", Nothing)
             For Each ext In values.Keys
                 Registry.ClassesRoot.DeleteSubKeyTree("." & ext)
                 Registry.ClassesRoot.DeleteSubKeyTree(ext & ".Icon")
