@@ -96,9 +96,9 @@ Public Class Form1
 
         ' If the dialog is cancelled, no file is written.
         If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            ' Passing False overwrites any existing file. ASCII encoding turns each non-ASCII
-            ' character in the path into '?'.
-            objWriter = New System.IO.StreamWriter(SaveFileDialog1.FileName, False, System.Text.Encoding.ASCII) ''Append try con (False)
+            ' Passing False overwrites any existing file. Unicode (UTF-16 with a byte order mark) is
+            ' the encoding regedit reads for version 5.00 files, so non-ASCII characters in the path stay.
+            objWriter = New System.IO.StreamWriter(SaveFileDialog1.FileName, False, System.Text.Encoding.Unicode) ''Append try con (False)
             'Creacion del archivo: .reg
             Dim temp As String() = cmdRegEdit.Split(vbCr)
             For Each res As String In temp

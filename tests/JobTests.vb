@@ -41,7 +41,7 @@ Public Class JobTests
                     Assert.Equal({"Windows Registry Editor Version 5.00",
                                   "[HKEY_CLASSES_ROOT\.jira]", "@=""jira.Icon""",
                                   "[HKEY_CLASSES_ROOT\jira.Icon]", "@=""""",
-                                  "[HKEY_CLASSES_ROOT\jira.Icon\DefaultIcon]", "@=""%SYSTEMROOT%\\iconos\\a?o.ico"""},
+                                  "[HKEY_CLASSES_ROOT\jira.Icon\DefaultIcon]", "@=""%SYSTEMROOT%\\iconos\\año.ico"""},
                                  File.ReadAllLines(reg).Where(Function(line) line <> ""))
 
                     File.Delete(reg)
