@@ -100,7 +100,7 @@ Public Class Form1
             ' the encoding regedit reads for version 5.00 files, so non-ASCII characters in the path stay.
             objWriter = New System.IO.StreamWriter(SaveFileDialog1.FileName, False, System.Text.Encoding.Unicode) ''Append try con (False)
             'Creacion del archivo: .reg
-            Dim temp As String() = cmdRegEdit.Split(vbCr)
+            Dim temp As String() = cmdRegEdit.Split({vbCrLf}, StringSplitOptions.None)
             For Each res As String In temp
                 objWriter.WriteLine(res)
                 objWriter.Flush()
