@@ -9,7 +9,7 @@ Public Class Form1
     Dim ico As Icon
     Dim hIcon As IntPtr
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExaminar.Click
+    Private Sub btnExaminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExaminar.Click
         'validacion y selección del archivo ico
         retVal = OpenFileDialog1.ShowDialog()
         If retVal = Windows.Forms.DialogResult.OK Then
