@@ -5,14 +5,12 @@ Imports System.IO
 Public Class Form1
 
     Dim dir_icon As String 'variable para la carga del icono
-    Dim retVal As DialogResult
     Dim ico As Icon
     Dim hIcon As IntPtr
 
     Private Sub btnExaminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExaminar.Click
         'validacion y selección del archivo ico
-        retVal = OpenFileDialog1.ShowDialog()
-        If retVal = Windows.Forms.DialogResult.OK Then
+        If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             If (OpenFileDialog1.CheckFileExists And OpenFileDialog1.CheckPathExists) Then
                 dir_icon = OpenFileDialog1.FileName
                 txtIco.Text = dir_icon
@@ -100,8 +98,7 @@ Public Class Form1
             ' the encoding regedit reads for version 5.00 files, so non-ASCII characters in the path stay.
             objWriter = New System.IO.StreamWriter(SaveFileDialog1.FileName, False, System.Text.Encoding.Unicode) ''Append try con (False)
             'Creacion del archivo: .reg
-            Dim temp As String() = cmdRegEdit.Split({vbCrLf}, StringSplitOptions.None)
-            For Each res As String In temp
+            For Each res As String In cmdRegEdit.Split({vbCrLf}, StringSplitOptions.None)
                 objWriter.WriteLine(res)
                 objWriter.Flush()
             Next
